@@ -48,6 +48,186 @@ namespace ConsoleApp6.solbeRel {
             this.Body = Body;
         }
     }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class HelloWorldRequest {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="HelloWorld", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.HelloWorldRequestBody Body;
+        
+        public HelloWorldRequest() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebLogonRequest {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebLogon", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebLogonRequestBody Body;
+        
+        public WebLogonRequest() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebLogonResponse {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebLogonResponse", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebLogonResponseBody Body;
+        
+        public WebLogonResponse() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebLogonCollectionServerRequest {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebLogonCollectionServer", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebLogonCollectionServerRequestBody Body;
+        
+        public WebLogonCollectionServerRequest() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebLogonCollectionServerResponse {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebLogonCollectionServerResponse", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebLogonCollectionServerResponseBody Body;
+        
+        public WebLogonCollectionServerResponse() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebCommandProcessorArrayRequest {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebCommandProcessorArray", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebCommandProcessorArrayRequestBody Body;
+        
+        public WebCommandProcessorArrayRequest() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebCommandProcessorArrayResponse {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebCommandProcessorArrayResponse", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebCommandProcessorArrayResponseBody Body;
+        
+        public WebCommandProcessorArrayResponse() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebDatabaseListRequest {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebDatabaseList", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebDatabaseListRequestBody Body;
+        
+        public WebDatabaseListRequest() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebDatabaseListResponse {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebDatabaseListResponse", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebDatabaseListResponseBody Body;
+        
+        public WebDatabaseListResponse() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class SaveFileRequest {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="SaveFile", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.SaveFileRequestBody Body;
+        
+        public SaveFileRequest() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class SaveFileResponse {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="SaveFileResponse", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.SaveFileResponseBody Body;
+        
+        public SaveFileResponse() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebSaveXMLRequest {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebSaveXML", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebSaveXMLRequestBody Body;
+        
+        public WebSaveXMLRequest() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebSaveXMLResponse {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebSaveXMLResponse", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebSaveXMLResponseBody Body;
+        
+        public WebSaveXMLResponse() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebSaveSpecialRequest {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebSaveSpecial", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebSaveSpecialRequestBody Body;
+        
+        public WebSaveSpecialRequest() {
+        }
+    }
+
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
+    [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
+    public class WebSaveSpecialResponse {
+        [System.ServiceModel.MessageBodyMemberAttribute(Name="WebSaveSpecialResponse", Namespace="http://webservices.garredex.net/", Order=0)]
+        public ConsoleApp6.solbeRel.WebSaveSpecialResponseBody Body;
+        
+        public WebSaveSpecialResponse() {
+        }
+    }
 }
 
 namespace ConsoleApp6.solbeRel {

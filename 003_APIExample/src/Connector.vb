@@ -158,7 +158,7 @@ Class Connector
         End Try
     End Function
 
-    Public Function CommandXML(command As String, arguments As String()) As String
+    Public Function CommandXML(command As String, ParamArray arguments As String()) As String
         Try
             ErrorMessage = ""
             If AccessType.ToLower = "rest" Then
@@ -186,7 +186,7 @@ Class Connector
         End Try
     End Function
 
-    Public Function SaveSpecial(command As String, ByVal xml As String, arguments As String()) As String
+    Public Function SaveSpecial(command As String, ByVal xml As String, ParamArray arguments As String()) As String
         Try
             ErrorMessage = ""
             If AccessType.ToLower = "rest" Then

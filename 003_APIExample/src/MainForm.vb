@@ -360,7 +360,7 @@ Public Class MainForm
             End if
             txtWebsite.Text = vEntry
             ' Get the username
-            vEntry = CStr( My.Settings("Username"))
+            vEntry = CStr( My.Settings("UserName"))
             If vEntry = "" Then
                 ' get the local user and domain 
                 txtUsername.Text = Environment.UserDomainName & "\" & Environment.UserName
@@ -387,7 +387,7 @@ Public Class MainForm
     End Sub
 
     Private Sub txtUsername_TextChanged(sender As Object, e As EventArgs) Handles txtUsername.TextChanged
-        My.Settings("Username") = txtUsername.Text
+        My.Settings("UserName") = txtUsername.Text
         My.Settings.Save()
         WebsiteChanged()
     End Sub
