@@ -1,6 +1,8 @@
 #!/usr/bin/env bash
-# Builds everything and starts the program under Mono.
+# Builds everything, starts the stand-in server and then the program under Mono; the stand-in
+# stops when the program closes.
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build APIExample.slnx
-MONO_IOMAP=all mono 003_APIExample/src/bin/Debug/net48/APIExample.exe
+source stubs/serve.sh
+mono 003_APIExample/src/bin/Debug/net48/APIExample.exe
