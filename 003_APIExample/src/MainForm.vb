@@ -304,7 +304,7 @@ Public Class MainForm
         Try
             'Perform a restful query
             If c.AccessType = "REST" Then  
-                Dim s As String = c.Restful("", "json", "AssetXML", "", "10269") 
+                Dim s As String = c.Restful("", "json", "commandprocessor", "AssetXML", "", "10269") 
                 If c.ErrorMessage <> "" Then 
                     InfoBox.Text = c.ErrorMessage 
                 Else 
@@ -325,7 +325,7 @@ Public Class MainForm
         Dim xn As XmlNode
         Dim rowIndex As Integer
         For Each xn In doc.DocumentElement.ChildNodes
-            rowIndex = 1
+            rowIndex += 1
             result.Append(rowindex).Append(","c)
             For Each child As XmlNode  In xn.childnodes
                 result.Append(child.InnerText).Append (","c)
@@ -469,7 +469,7 @@ Public Class MainForm
         Try
             'Perform a restful query
             If c.AccessType = "REST" Then  
-                Dim s As String = c.Restful("all", "json", "form", "", "form=jira asset panel&assetid=1") 
+                Dim s As String = c.Restful("all", "json", "form", "", "", "form=jira asset panel&assetid=1") 
                 If c.ErrorMessage <> "" Then 
                     InfoBox.Text = c.ErrorMessage 
                 Else 
