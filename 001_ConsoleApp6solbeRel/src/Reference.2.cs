@@ -306,6 +306,9 @@ namespace ConsoleApp6.solbeRel {
     [System.Diagnostics.DebuggerStepThroughAttribute()]
     public class WebServiceSoapClient : System.ServiceModel.ClientBase<ConsoleApp6.solbeRel.WebServiceSoap>, ConsoleApp6.solbeRel.WebServiceSoap {
         
+        // The Task forms run the blocking operation on the thread pool: Mono's WCF looks for a Task
+        // operation's reply under the element {Operation}AsyncResponse, which the service never sends.
+        
         public WebServiceSoapClient() {
         }
         
@@ -351,7 +354,7 @@ namespace ConsoleApp6.solbeRel {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
         System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebLogonResponse> ConsoleApp6.solbeRel.WebServiceSoap.WebLogonAsync(ConsoleApp6.solbeRel.WebLogonRequest request) {
-            return base.Channel.WebLogonAsync(request);
+            return System.Threading.Tasks.Task.Run(() => this.Channel.WebLogon(request));
         }
         
         public System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebLogonResponse> WebLogonAsync(string sLogonIdentity, string sUserName, string sPassword, string sDatabase, string sIP, string sDNS, int lPort, string sScheme, string sNonce, System.DateTime datNonce) {
@@ -396,7 +399,7 @@ namespace ConsoleApp6.solbeRel {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
         System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebLogonCollectionServerResponse> ConsoleApp6.solbeRel.WebServiceSoap.WebLogonCollectionServerAsync(ConsoleApp6.solbeRel.WebLogonCollectionServerRequest request) {
-            return base.Channel.WebLogonCollectionServerAsync(request);
+            return System.Threading.Tasks.Task.Run(() => this.Channel.WebLogonCollectionServer(request));
         }
         
         public System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebLogonCollectionServerResponse> WebLogonCollectionServerAsync(string sUserName, string sPassword, string sDatabase, string sIP, string sCollectionServerName, string sDNS, int lPort, string sScheme, string sNonce, System.DateTime datNonce) {
@@ -442,7 +445,7 @@ namespace ConsoleApp6.solbeRel {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
         System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebCommandProcessorArrayResponse> ConsoleApp6.solbeRel.WebServiceSoap.WebCommandProcessorArrayAsync(ConsoleApp6.solbeRel.WebCommandProcessorArrayRequest request) {
-            return base.Channel.WebCommandProcessorArrayAsync(request);
+            return System.Threading.Tasks.Task.Run(() => this.Channel.WebCommandProcessorArray(request));
         }
         
         public System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebCommandProcessorArrayResponse> WebCommandProcessorArrayAsync(string sHash, string sUserName, string sDatabase, string sIP, string sCommand, ConsoleApp6.solbeRel.ArrayOfString sArguments, string sDNS, int lPort, string sScheme, string sNonce, System.DateTime datNonce) {
@@ -477,7 +480,7 @@ namespace ConsoleApp6.solbeRel {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
         System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebDatabaseListResponse> ConsoleApp6.solbeRel.WebServiceSoap.WebDatabaseListAsync(ConsoleApp6.solbeRel.WebDatabaseListRequest request) {
-            return base.Channel.WebDatabaseListAsync(request);
+            return System.Threading.Tasks.Task.Run(() => this.Channel.WebDatabaseList(request));
         }
         
         public System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebDatabaseListResponse> WebDatabaseListAsync(string sURL) {
@@ -514,7 +517,7 @@ namespace ConsoleApp6.solbeRel {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
         System.Threading.Tasks.Task<ConsoleApp6.solbeRel.SaveFileResponse> ConsoleApp6.solbeRel.WebServiceSoap.SaveFileAsync(ConsoleApp6.solbeRel.SaveFileRequest request) {
-            return base.Channel.SaveFileAsync(request);
+            return System.Threading.Tasks.Task.Run(() => this.Channel.SaveFile(request));
         }
         
         public System.Threading.Tasks.Task<ConsoleApp6.solbeRel.SaveFileResponse> SaveFileAsync(string sHash, string sUserName, string sDatabase, string sIP, string sFileName, byte[] bByteArray, bool bPCAnalyser, string sDNS, int lPort, string sScheme, string sNonce, System.DateTime datNonce) {
@@ -562,7 +565,7 @@ namespace ConsoleApp6.solbeRel {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
         System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebSaveXMLResponse> ConsoleApp6.solbeRel.WebServiceSoap.WebSaveXMLAsync(ConsoleApp6.solbeRel.WebSaveXMLRequest request) {
-            return base.Channel.WebSaveXMLAsync(request);
+            return System.Threading.Tasks.Task.Run(() => this.Channel.WebSaveXML(request));
         }
         
         public System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebSaveXMLResponse> WebSaveXMLAsync(string sHash, string sUserName, string sDatabase, string sIP, string sXML, bool bIgnoreWarnings, string sDNS, int lPort, string sScheme, string sNonce, System.DateTime datNonce) {
@@ -611,7 +614,7 @@ namespace ConsoleApp6.solbeRel {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
         System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebSaveSpecialResponse> ConsoleApp6.solbeRel.WebServiceSoap.WebSaveSpecialAsync(ConsoleApp6.solbeRel.WebSaveSpecialRequest request) {
-            return base.Channel.WebSaveSpecialAsync(request);
+            return System.Threading.Tasks.Task.Run(() => this.Channel.WebSaveSpecial(request));
         }
         
         public System.Threading.Tasks.Task<ConsoleApp6.solbeRel.WebSaveSpecialResponse> WebSaveSpecialAsync(string sHash, string sUserName, string sDatabase, string sIP, string sXML, string sCommand, ConsoleApp6.solbeRel.ArrayOfString sArguments, bool bIgnoreWarnings, string sDNS, int lPort, string sScheme, string sNonce, System.DateTime datNonce) {
@@ -647,7 +650,7 @@ namespace ConsoleApp6.solbeRel {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
         System.Threading.Tasks.Task<ConsoleApp6.solbeRel.HelloWorldResponse> ConsoleApp6.solbeRel.WebServiceSoap.HelloWorldAsync(ConsoleApp6.solbeRel.HelloWorldRequest request) {
-            return base.Channel.HelloWorldAsync(request);
+            return System.Threading.Tasks.Task.Run(() => this.Channel.HelloWorld(request));
         }
         
         public System.Threading.Tasks.Task<ConsoleApp6.solbeRel.HelloWorldResponse> HelloWorldAsync() {
