@@ -89,8 +89,8 @@ app.Map("/api/api.ashx", async (HttpContext ctx) =>
     var q = ctx.Request.Query;
     var body = await new StreamReader(ctx.Request.Body).ReadToEndAsync();
     var xml = body.StartsWith("xml=") ? Uri.UnescapeDataString(body[4..]) : body;
-    var args = new string[q.Keys.Where(k => k.StartsWith("arg") && int.TryParse(k[3..], out _)).Select(k => int.Parse(k[3..]) + 1).DefaultIfEmpty(0).Max()];
-    foreach (var k in q.Keys.Where(k => k.StartsWith("arg") && int.TryParse(k[3..], out _))) args[int.Parse(k[3..])] = q[k];
+    var numbered = q.Keys.Where(k => k.StartsWith("arg") && int.TryParse(k[3..], out _)).ToDictionary(k => int.Parse(k[3..]), k => (string)q[k]);
+    var arguments = Enumerable.Range(0, numbered.Keys.DefaultIfEmpty(-1).Max() + 1).Select(i => numbered.GetValueOrDefault(i)).ToArray();
     var items = new JsonArray();
     try
     {
@@ -109,9 +109,9 @@ app.Map("/api/api.ashx", async (HttpContext ctx) =>
                 var db = RestDb(ctx.Request);
                 var result = command switch
                 {
-                    "save" => store.Run(db, "save", args, xml),
-                    "savespecial" => store.Run(db, q["savespecial"], args, xml),
-                    _ => store.Run(db, command, args, null),
+                    "save" => store.Run(db, "save", arguments, xml),
+                    "savespecial" => store.Run(db, q["savespecial"], arguments, xml),
+                    _ => store.Run(db, command, arguments, null),
                 };
                 JsonNode value = result;
                 // With format=json, records come as an array of objects, one member per field.
