@@ -210,20 +210,20 @@ Class Connector
 
                 Case "save", "savespecial"
                     Dim sb As New System.Text.StringBuilder(Path)
-                    sb.Append("/api/api.ashx?command=" & command & "&savespecial=" & subcommand)
+                    sb.Append("/api/api.ashx?command=" & command & "&savespecial=" & Uri.EscapeDataString(subcommand))
                     ' Empty arguments are skipped but the index is kept, so argN always matches
                     ' the array position.
                     For i As Integer = 0 To arguments.Length - 1
                         Dim arg As String = arguments(i)
                         If arg <> "" Then
-                            sb.Append("&arg" & i & "=" & arg)
+                            sb.Append("&arg" & i & "=" & Uri.EscapeDataString(arg))
                         End If
                     Next
                     Dim webClient As WebClient = PrepareRestfulCall()
                     ' This must run after PrepareRestfulCall, because that call is what sets
                     ' _addapikey when no session exists.
                     If _addapikey = True Then AddAPIKey(sb)
-                    Dim s As String = "xml=" + Uri.EscapeUriString(xml)
+                    Dim s As String = "xml=" + Uri.EscapeDataString(xml)
                     Dim result As String = webClient.UploadString(sb.ToString(), "POST", s)
                     Dim res As String = GetResultFromJson(result, "error")
                     If res <> "" Then

@@ -368,7 +368,12 @@ Public Class MainForm
             Else
                 txtUsername.Text = vEntry
                 Dim s As String  = CStr(My.Settings("Password"))
-                txtPassword.Text = s
+                ' the password is saved encrypted for this user; one that can't be decrypted loads empty
+                Try
+                    txtPassword.Text = Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(s), Nothing, DataProtectionScope.CurrentUser))
+                Catch
+                    txtPassword.Text = ""
+                End Try
             End If
             txtCustom.Text = CStr( My.Settings("Custom"))
             WebsiteChanged()
@@ -393,7 +398,7 @@ Public Class MainForm
     End Sub
 
     Private Sub txtPassword_TextChanged(sender As Object, e As EventArgs) Handles txtPassword.TextChanged
-        My.Settings("Password") = txtPassword.Text
+        My.Settings("Password") = Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(txtPassword.Text), Nothing, DataProtectionScope.CurrentUser))
         My.Settings.Save()
         WebsiteChanged()
     End Sub

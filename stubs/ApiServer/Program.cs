@@ -88,7 +88,8 @@ app.Map("/api/api.ashx", async (HttpContext ctx) =>
 {
     var q = ctx.Request.Query;
     var body = await new StreamReader(ctx.Request.Body).ReadToEndAsync();
-    var xml = body.StartsWith("xml=") ? Uri.UnescapeDataString(body[4..]) : body;
+    // The body is a form: xml=<escaped xml>.
+    var xml = Microsoft.AspNetCore.WebUtilities.QueryHelpers.ParseQuery(body).TryGetValue("xml", out var x) ? x.ToString() : body;
     var numbered = q.Keys.Where(k => k.StartsWith("arg") && int.TryParse(k[3..], out _)).ToDictionary(k => int.Parse(k[3..]), k => (string)q[k]);
     var arguments = Enumerable.Range(0, numbered.Keys.DefaultIfEmpty(-1).Max() + 1).Select(i => numbered.GetValueOrDefault(i)).ToArray();
     var items = new JsonArray();

@@ -108,7 +108,7 @@ Public Class JobTests
     <Theory, InlineData(0), InlineData(1)>
     Public Sub GetOneAssetEditAndSaveIt(access As Integer)
         Logon(access)
-        Assert.StartsWith("1,2,1,Desktop tower,", Click(f.GetOneAsset))
+        Assert.StartsWith("1,2,1,Desktop tower & keyboard,", Click(f.GetOneAsset))
         Dim notes = "notes=Updated by api test "
         Assert.Contains(notes, Click(f.ChangeXML))
         Dim stamp = f.InfoBox.Text.Split({notes}, StringSplitOptions.None)(1).Substring(0, 20)
@@ -167,6 +167,9 @@ Public Class JobTests
         Dim pdf = System.Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(file))
         Assert.StartsWith("%PDF", pdf)
         Assert.Contains("(1  1  Laptop 14in", pdf)
+        Dim c = CType(GetType(MainForm).GetField("c", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Connector)
+        c.SaveSpecial("specialdbtransformrun", "<params/>", "Assets & Custodians #2")
+        Assert.Equal("Unknown transformation 'Assets & Custodians #2'", c.ErrorMessage)
     End Sub
 
     <Theory, InlineData(0), InlineData(1)>
