@@ -5,4 +5,4 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build APIExample.slnx
 source stubs/serve.sh
-mono 003_APIExample/src/bin/Debug/net48/APIExample.exe
+mono APIExample/bin/Debug/net48/APIExample.exe
