@@ -97,11 +97,11 @@ Public Class MainForm
             If c.ErrorMessage <> "" Then Throw New Exception (c.ErrorMessage)
             ' Change the xml
             ' Load the xml result into an xml document object
-            Dim normalsXML As XmlDocument = New XmlDocument ()
-            normalsXML.LoadXml(_xml)
+            Dim assetXML As XmlDocument = New XmlDocument ()
+            assetXML.LoadXml(_xml)
             ' Change the notes field in each record
             Dim xn As XmlNode
-            For Each xn In normalsXML.DocumentElement.ChildNodes
+            For Each xn In assetXML.DocumentElement.ChildNodes
                 ' Select the notes field
                 Dim notesfield As XmlNode  = xn.SelectSingleNode(tagid)
                 Dim currentvalue As String = notesfield.InnerText
@@ -109,7 +109,7 @@ Public Class MainForm
                     notesfield.InnerText = s
                 End If
             Next
-            _xml = normalsXML.OuterXml
+            _xml = assetXML.OuterXml
             InfoBox.Text &= vbcrlf & "XML Changed " & vbcrlf & "notes=" & s & vbcrlf & XMLToString(_xml) & vbcrlf & vbcrlf & XMLToString (_XML)
 
         Catch ex As Exception
@@ -412,7 +412,7 @@ Public Class MainForm
         WebsiteChanged()
     End Sub
 
-    Private Sub txtCustom_TextChanged(sender As Object, e As KeyEventArgs) Handles txtCustom.KeyUp
+    Private Sub txtCustom_KeyUp(sender As Object, e As KeyEventArgs) Handles txtCustom.KeyUp
         Try
             Select Case e.KeyCode
                 Case Keys.Enter
