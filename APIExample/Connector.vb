@@ -54,8 +54,7 @@ Class Connector
     End Property
     Public ReadOnly Property DataPath As String
         Get
-            Dim sPath = Path & "/customerdata/" & _db
-            Return sPath
+            Return Path & "/customerdata/" & _db
         End Get
     End Property
     Public Sub Connect(username As String, password As System.Security.SecureString)
@@ -96,7 +95,6 @@ Class Connector
 
                 Dim resp As System.Net.WebResponse = ex.Response
                 If resp IsNot Nothing Then
-                    resp.GetResponseStream()
                     Dim msg As String
                     Using sr As StreamReader = New StreamReader(resp.GetResponseStream(), System.Text.Encoding.UTF8)
                         msg = sr.ReadToEnd()
@@ -229,8 +227,7 @@ Class Connector
                     If res <> "" Then
                         Throw New Exception(res)
                     Else
-                        Dim sResult As String = GetResultFromJson(result, output)
-                        Return sResult
+                        Return GetResultFromJson(result, output)
                     End If
 
                 Case "form"
@@ -239,8 +236,7 @@ Class Connector
                     ' as it is, not parsed as JSON.
                     sb.Append("/xpanel.aspx?" & arguments(0) & "&apikey=" & _username & "&database=" & _db)
                     Dim webClient As WebClient = PrepareRestfulCall()
-                    Dim result As String = webClient.DownloadString(sb.ToString())
-                    Return result
+                    Return webClient.DownloadString(sb.ToString())
 
                 Case Else
                     Dim sb As New System.Text.StringBuilder(Path)
@@ -261,8 +257,7 @@ Class Connector
                     If res <> "" Then
                         Throw New Exception(res)
                     Else
-                        Dim sVal As String = GetResultFromJson(result, output)
-                        Return sVal
+                        Return GetResultFromJson(result, output)
                     End If
 
             End Select
